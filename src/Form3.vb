@@ -224,7 +224,7 @@ Public Class Form3
                 Form5.Button14.Visible = True
                 Form5.Show()
                 FORM5.Left -= 40
-                Dim s as string = year(Now).ToString + " " + Month(Now).ToString + " " + day(now).ToString
+                Dim s as string = year(Now).ToString + " " + Month(Now).ToString + " " + DateAndTime.Day(now).ToString
                 insert(" " + s, False)
                 RichTextBox1.SelectionStart -= s.Length
                 RichTextBox1.SelectionLength = s.Length
@@ -303,7 +303,7 @@ Public Class Form3
         Form5.Button13.Visible = True
         Form5.Button14.Visible = True
         Form5.Show()
-        Dim s as string = year(Now).ToString + " " + Month(Now).ToString + " " + day(now).ToString
+        Dim s as string = year(Now).ToString + " " + Month(Now).ToString + " " + DateAndTime.Day(now).ToString
         insert("#note " + s, False)
         RichTextBox1.SelectionStart -= s.Length
         RichTextBox1.SelectionLength = s.Length
