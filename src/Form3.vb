@@ -85,8 +85,8 @@ Public Class Form3
             Exit Sub
         End Try
         ' The pre-edit data goes to autobak once per run, after the new file is written, and only
-        ' when the length changed. An edit that keeps the length does not trigger it.
-        If Form1.data.Length <> RichTextBox1.Text.Length And Not Form1.backup Then
+        ' when the text changed.
+        If Form1.data <> RichTextBox1.Text And Not Form1.backup Then
             Try
                 My.Computer.FileSystem.WriteAllText(Form1.autobak, Form1.data, False)
                 Form1.backup = True
@@ -775,8 +775,9 @@ hittadone:
         Dim a As Integer
         Dim b As Integer
         If Not markthisnote() Then Return False
-        ' Leaves out the last marked character, the one just before the next '#'.
-        If RichTextBox1.SelectionLength > 0 Then RichTextBox1.SelectionLength -= 1
+        ' Leaves out the last marked character, the one just before the next '#'. Lengths are
+        ' taken from SelectedText, as Mono's SelectionLength counts each line break twice.
+        If RichTextBox1.SelectedText.Length > 0 Then RichTextBox1.SelectionLength = RichTextBox1.SelectedText.Length - 1
         ' The note text starts after the first line break, the end of the #note line.
         l = InStr(RichTextBox1.SelectedText, vbLf)
         If l <= 0 Then
@@ -784,7 +785,7 @@ hittadone:
             Return False
         End If
         b = RichTextBox1.SelectionStart + l
-        a = RichTextBox1.SelectionLength - l
+        a = RichTextBox1.SelectedText.Length - l
         RichTextBox1.SelectionStart = b
         RichTextBox1.SelectionLength = a
         ' Strips every leading ' and ! so the note is normal before a new mark is added.
