@@ -155,6 +155,18 @@ Public Class Form1
     End Sub
 
     ''' <summary>
+    ''' Reads the next token as CHOP does, but only from the command's own line; else a is "".
+    ''' </summary>
+    Private Sub CHOPline(ByRef a As String)
+        Dim p As Integer = compos
+        CHOP(a)
+        If InStr(Mid(com, p, ocompos - p), vbLf) > 0 Then
+            a = ""
+            compos = p
+        End If
+    End Sub
+
+    ''' <summary>
     ''' The token a that CHOP read last, in the case that the data file writes it.
     ''' </summary>
     Private Function orig(ByVal a As String) As String
@@ -251,7 +263,6 @@ Public Class Form1
     Private Sub readnote()
         Dim n As New note
         Dim a As String = ""
-        Dim p As Integer
         n.start = cmdpos
         CHOP(a)
         If isnum(a) AndAlso Val(a) > 2010 Then
@@ -267,17 +278,13 @@ Public Class Form1
             CHOP(a)
             If a = "" Or a.Contains("#") Then fault("Weekday expected.") : Exit Sub
             n.every = a.Split("/"c, ","c)
-            ' "to" counts only on the command's own line.
-            p = compos
-            CHOP(a)
-            If a = "to" And InStr(Mid(com, p, ocompos - p), vbLf) = 0 Then
+            CHOPline(a)
+            If a = "to" Then
                 Try
                     n.last = New Date(number(), number(), number())
                 Catch ex As Exception
                     fault("Date expected after ""to"".") : Exit Sub
                 End Try
-            Else
-                compos = p
             End If
         ElseIf isnum(a) AndAlso Val(a) >= 1 AndAlso Val(a) <= Date.DaysInMonth(2000, n.month) Then
             n.day = Val(a)
@@ -286,7 +293,7 @@ Public Class Form1
         End If
         Dim slut As Integer = InStr(compos, com, "#")
         If slut = 0 Then slut = com.Length + 1
-        p = InStr(compos, com, vbLf)
+        Dim p As Integer = InStr(compos, com, vbLf)
         n.text = ""
         If p > 0 And p < slut Then n.text = Mid(data, p + 1, slut - p - 1).Trim
         If n.text.StartsWith("!") Then n.kind = 1
@@ -307,16 +314,11 @@ Public Class Form1
         CHOP(a)
         Dim size As Single = Val(Strings.Replace(a, ",", "."))
         If size <= 0 Then fault("Font size expected.") : Exit Sub
-        Dim p As Integer = compos
-        CHOP(a)
-        If a.EndsWith("/") And InStr(Mid(com, p, ocompos - p), vbLf) = 0 Then
-            If a.Contains("b/") Then st = st Or FontStyle.Bold
-            If a.Contains("i/") Then st = st Or FontStyle.Italic
-            If a.Contains("u/") Then st = st Or FontStyle.Underline
-            If a.Contains("s/") Then st = st Or FontStyle.Strikeout
-        Else
-            compos = p
-        End If
+        CHOPline(a)
+        If a.Contains("b/") Then st = st Or FontStyle.Bold
+        If a.Contains("i/") Then st = st Or FontStyle.Italic
+        If a.Contains("u/") Then st = st Or FontStyle.Underline
+        If a.Contains("s/") Then st = st Or FontStyle.Strikeout
         Dim f As New Font(name, size, st)
         If typ = "#font" Then f0 = f
         If typ = "#font.dates" Then fh = f
@@ -355,6 +357,7 @@ Public Class Form1
         entries.Clear()
         mm = -1
         hastoday = False
+        Dim bold As New Font(fh, fh.Style Or FontStyle.Bold)
         For k As Integer = -Math.Max(past, hotpast) To future
             Dim d As Date = Date.Today.AddDays(k)
             Dim head As Boolean = False
@@ -369,7 +372,7 @@ Public Class Form1
                         If k > 1 Then h &= " " & k & " " & words(2)
                         If k < -1 Then h &= " " & -k & " " & words(3)
                         If k = -1 Then h &= " " & words(4)
-                        add(h & vbLf, If(k >= 0 And k <= highlight, New Font(fh, fh.Style Or FontStyle.Bold), fh), Color.Black)
+                        add(h & vbLf, If(k >= 0 And k <= highlight, bold, fh), Color.Black)
                         head = True
                     End If
                     Dim t As String = Regex.Replace(notes(i).text, "\*(\d{4})", Function(m As Match) (d.Year - m.Groups(1).Value).ToString)
