@@ -24,6 +24,17 @@ Module Ui
             t.IsBackground = True
             t.Start()
             ready.WaitOne()
+            ' The forms close and the loop ends before the runner unloads the tests, so no
+            ' finalizer of a form runs after its thread is gone.
+            AddHandler AppDomain.CurrentDomain.DomainUnload,
+                Sub()
+                    host.Invoke(Sub()
+                                    closeforms()
+                                    host.Dispose()
+                                    Application.ExitThread()
+                                End Sub)
+                    t.Join(5000)
+                End Sub
         End If
         host.Invoke(body)
     End Sub
@@ -39,13 +50,17 @@ Module Ui
         Next
     End Sub
 
+    Private Sub closeforms()
+        For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
+            If f IsNot host Then f.Dispose()
+        Next
+    End Sub
+
     ''' <summary>
     ''' Starts the program's main window afresh on a data file holding text (none for Nothing).
     ''' </summary>
     Sub Open(ByVal text As String, Optional ByVal check As Boolean = False)
-        For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
-            If f IsNot host Then f.Dispose()
-        Next
+        closeforms()
         Messages.Clear()
         Answer = DialogResult.Yes
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath, "calendar-test-" & Guid.NewGuid.ToString & ".txt")
