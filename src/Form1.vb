@@ -204,7 +204,9 @@ Public Class Form1
         days = {"Sunday", "Monday", "Tuesday", "Wednesday", "Thursday", "Friday", "Saturday", "day", "workday"}
         words = {"Today!", "Tomorrow.", "days left.", "days ago.", "Yesterday."}
         f0 = RichTextBox1.Font : f1 = f0 : f2 = f0 : fh = f0
+        ' entries points into notes, and display, which rebuilds it, is skipped on a fault.
         notes.Clear()
+        entries.Clear()
         com = data.ToLower
         cmdpos = InStr(com, "#")
         While cmdpos > 0 And Not err

@@ -82,6 +82,18 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub FollowFindsNothingAfterASaveThatReportsAFault()
+        Run(Sub()
+                Open("#note " & Today(0) & vbLf & "first" & vbLf & "#note " & Today(1) & vbLf & "second" & vbLf)
+                Edit("#bogus" & vbLf & Form1.data, 30)
+                Form3.Button1.PerformClick()
+                Assert.True(Form1.err And Form3.Visible)
+                Form1.follow()
+                Assert.Equal("", Form1.RichTextBox1.SelectedText)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AdjusttimeMovesEachTimeAroundMidnight()
         Run(Sub()
                 Dim t As String = "at 23:59 and 0:00"
