@@ -83,6 +83,8 @@ Public Class Form1
 
     Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         writewinpos()
+        ' Mono's NotifyIcon does not join the form's components, so it is disposed here.
+        NotifyIcon1.Dispose()
     End Sub
 
     Public Sub writewinpos()

@@ -94,6 +94,17 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub ExitFromTheTrayMenuTakesTheTrayIconAlong()
+        Run(Sub()
+                Open(Nothing)
+                Dim gone As Boolean = False
+                AddHandler Form1.NotifyIcon1.Disposed, Sub() gone = True
+                Form1.ExitToolStripMenuItem.PerformClick()
+                Assert.True(gone)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AdjusttimeMovesEachTimeAroundMidnight()
         Run(Sub()
                 Dim t As String = "at 23:59 and 0:00"
