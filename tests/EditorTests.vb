@@ -67,6 +67,27 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub PastedTextAndPlainTakeTheEditorsOwnFontAndColour()
+        Run(Sub()
+                Open(Nothing)
+                Edit("ab", 1)
+                Dim box As RichTextBox = Form3.RichTextBox1
+                box.SelectedRtf = "{\rtf1\ansi{\colortbl;\red255\green0\blue0;}\cf1\b RED\b0}"
+                Assert.Equal("aREDb", box.Text)
+                Assert.Equal(4, box.SelectionStart)
+                box.Select(2, 1)
+                Assert.Equal(box.ForeColor.ToArgb, box.SelectionColor.ToArgb)
+                Assert.Equal(box.Font, box.SelectionFont)
+                box.SelectionColor = Color.Red
+                box.Select(3, 0)
+                Form3.Button2.PerformClick()
+                Assert.Equal(3, box.SelectionStart)
+                box.Select(2, 1)
+                Assert.Equal(box.ForeColor.ToArgb, box.SelectionColor.ToArgb)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SortOrdersNotesByDateAndLeavesAFaultyTextAsItWas()
         Run(Sub()
                 Open(Nothing)
