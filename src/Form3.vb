@@ -698,6 +698,9 @@ no:
                 ' includes the trailing line breaks.
                 apa = InStr(pos, RichTextBox1.Text, "#")
                 If apa = 0 Then apa = RichTextBox1.TextLength + 1
+                ' Mono's Select reuses the length of the last selection made in code, which keys and
+                ' clicks leave in place, and can then select nothing; clearing it first avoids that.
+                RichTextBox1.SelectionLength = 0
                 RichTextBox1.Select(before - 1, apa - before)
                 RichTextBox1.Focus()
                 Return True

@@ -53,6 +53,19 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub MarkThisOneMarksTheCommandUnderTheCaretAfterAnEarlierMark()
+        Run(Sub()
+                Open(Nothing)
+                Edit("My reminders" & vbLf & "#note 12 14" & vbLf & "First note" & vbLf & vbLf & "#note 12 20" & vbLf & "Second note" & vbLf & vbLf & "#past 1 30" & vbLf & "#future 30" & vbLf, 52)
+                Form3.Button11.PerformClick()
+                Assert.Equal("#note 12 20" & vbLf & "Second note" & vbLf & vbLf, Form3.RichTextBox1.SelectedText)
+                Press(Keys.Down)
+                Form3.Button11.PerformClick()
+                Assert.Equal("#future 30" & vbLf, Form3.RichTextBox1.SelectedText)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub HotColdAndNormalSetAndClearTheFirstCharacter()
         Run(Sub()
                 Open(Nothing)

@@ -89,6 +89,14 @@ Module Ui
         If e.KeyChar <> Chr(0) Then Form3.RichTextBox1.SelectedText = e.KeyChar
     End Sub
 
+    ''' <summary>
+    ''' Presses key k in the editor as the keyboard does, for the keys that move the caret.
+    ''' </summary>
+    Sub Press(ByVal k As Keys)
+        Dim m As Message = Message.Create(Form3.RichTextBox1.Handle, &H100, k, IntPtr.Zero)
+        GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form3.RichTextBox1, {m})
+    End Sub
+
     Function Today(ByVal days As Integer) As String
         Dim d As Date = Date.Today.AddDays(days)
         Return d.Month & " " & d.Day
