@@ -216,6 +216,8 @@ Public Class Form3
                 ' Form1.days is read at indices 0 to 8.
                 If kolla(Form1.days(i) & "/") Then wdays.Show()
             Next
+            ' wdays takes the focus on Show; the editor keeps the keys, as with Form5.
+            RichTextBox1.Focus()
             Exit Sub
         End If
         If e.KeyChar = " " Then
@@ -245,7 +247,10 @@ Public Class Form3
                 Form5.Show()
                 RichTextBox1.Focus()
             end if
-            If kolla(" every ") Then wdays.Show()
+            If kolla(" every ") Then
+                wdays.Show()
+                RichTextBox1.Focus()
+            End If
             ' The 5 selected characters are the HH:MM part only if Form1.tva returns two
             ' characters.
             If kolla("*alarm ") Then

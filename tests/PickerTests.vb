@@ -32,13 +32,16 @@ Public Class PickerTests
     End Sub
 
     <Fact>
-    Public Sub WeekdayPickerInsertsADayName()
+    Public Sub WeekdayPickerInsertsADayNameAndLeavesTheKeysToTheEditor()
         Run(Sub()
                 Open(Nothing)
                 Edit("#note every", 11)
                 Type(" "c)
+                Assert.True(Form3.RichTextBox1.Focused)
                 CType(MyProject.Forms.wdays.FlowLayoutPanel1.Controls(1), Button).PerformClick()
-                Assert.Equal("#note every Monday", Form3.RichTextBox1.Text)
+                Type("/"c)
+                Assert.True(MyProject.Forms.wdays.Visible And Form3.RichTextBox1.Focused)
+                Assert.Equal("#note every Monday/", Form3.RichTextBox1.Text)
             End Sub)
     End Sub
 
