@@ -163,13 +163,20 @@ Public Class Form3
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim a As Integer
         a = RichTextBox1.SelectionStart
-        ' Giving all the text the editor's own font and colour drops colors and styles, then the
-        ' caret is put back. (Mono ignores re-assigning an unchanged Text.)
+        ' plain drops colors and styles, then the caret is put back.
+        plain()
+        RichTextBox1.Select(a, 0)
+        RichTextBox1.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Gives all the text the editor's own font and colour. (Mono ignores re-assigning an
+    ''' unchanged Text, so that is not used.)
+    ''' </summary>
+    Sub plain()
         RichTextBox1.SelectAll()
         RichTextBox1.SelectionFont = RichTextBox1.Font
         RichTextBox1.SelectionColor = RichTextBox1.ForeColor
-        RichTextBox1.Select(a, 0)
-        RichTextBox1.Focus()
     End Sub
 
     Private Sub RichTextBox1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles RichTextBox1.MouseClick
@@ -831,15 +838,13 @@ hittadone:
 
     Private Sub RichTextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RichTextBox1.TextChanged
         Static oldtxtl As Integer = 0
-        ' A length jump of more than one character means a paste or an inserted block, and giving
-        ' all the text the editor's own font and colour drops any formatting it carried. oldtxtl
-        ' is updated first, so an event that this raises sees no length change and does not repeat.
+        ' A length jump of more than one character means a paste or an inserted block, and plain
+        ' drops any formatting it carried. oldtxtl is updated first, so an event that this raises
+        ' sees no length change and does not repeat.
         If RichTextBox1.TextLength - oldtxtl > 1 Then
             Dim oldcurs As Integer = RichTextBox1.SelectionStart
             oldtxtl = RichTextBox1.TextLength
-            RichTextBox1.SelectAll()
-            RichTextBox1.SelectionFont = RichTextBox1.Font
-            RichTextBox1.SelectionColor = RichTextBox1.ForeColor
+            plain()
             RichTextBox1.SelectionLength = 0
             RichTextBox1.SelectionStart = oldcurs
         End If
