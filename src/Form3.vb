@@ -620,8 +620,9 @@ klart2:
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim alm As String = ""
             Try
+                ' ALM.data is ISO-8859-1, one character a byte, so Chr(182) and "+" read as themselves.
                 ' A line feed is appended so the last line ends like the others.
-                alm = My.Computer.FileSystem.ReadAllText(OpenFileDialog1.FileName, System.Text.Encoding.UTF7) + Chr(10)
+                alm = My.Computer.FileSystem.ReadAllText(OpenFileDialog1.FileName, System.Text.Encoding.GetEncoding("iso-8859-1")) + Chr(10)
             Catch ex As Exception
                 MsgBox("Could not load " & OpenFileDialog1.FileName)
                 Exit Sub
