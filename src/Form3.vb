@@ -187,25 +187,25 @@ Public Class Form3
 
     Public Function kolla(ByVal a As String) As Boolean
         Dim b As String
-        Static kum As Integer
+        Static last As Integer
         Static n As Integer
         Static i As Integer
         ' Any selection counts as no match, since typing would replace it.
         If RichTextBox1.SelectionLength Then Return False
         b = a.ToUpper
         a = a.ToLower
-        kum = RichTextBox1.SelectionStart
+        last = RichTextBox1.SelectionStart
         n = RichTextBox1.TextLength
-        kum -= 1
-        If kum < 0 Then Return False
+        last -= 1
+        If last < 0 Then Return False
         ' KeyPress runs before the typed key enters the text, so only the first a.Length - 1
         ' characters of a are compared with the text ending at the caret. The last character is
         ' the key being typed. Example: for "#note " the 5 characters before the caret must read
         ' "#note".
-        i = kum - a.Length + 2
+        i = last - a.Length + 2
         If i < 0 Then Return False
         n = 0
-        While (i <= kum)
+        While (i <= last)
             ' Each character may match in either case.
             If RichTextBox1.Text.Chars(i) <> a.Chars(n) And RichTextBox1.Text.Chars(i) <> b.Chars(n) Then Return False
             i += 1
@@ -528,7 +528,7 @@ klart2:
         Dim start As Integer
         Dim x As Integer
         Dim slut As Integer
-        Dim mom As Integer
+        Dim nexthash As Integer
         Dim nextnot As Integer
         Dim t As String
         Dim ut As String
@@ -566,14 +566,14 @@ klart2:
             ' Extends the run past each "#not" up to the first '#' that does not start "#not". a
             ' ends on that '#', or at the text length when no '#' follows.
             Do
-                mom = InStr(slut, tx, "#")
-                If mom = 0 Then
+                nexthash = InStr(slut, tx, "#")
+                If nexthash = 0 Then
                     a = tx.Length
                     Exit Do
                 End If
                 nextnot = InStr(slut, tx, "#not")
-                If mom < nextnot Or nextnot = 0 Then
-                    a = mom
+                If nexthash < nextnot Or nextnot = 0 Then
+                    a = nexthash
                     Exit Do
                 End If
                 slut = nextnot + 1
@@ -690,7 +690,7 @@ no:
     ''' Returns True with the command selected, or False after a message.
     ''' </summary>
     Public Function markthisnote()
-        Dim apa As Integer
+        Dim after As Integer
         If RichTextBox1.TextLength >= 4 Then
             Dim pos As Integer
             Dim before As Integer
@@ -709,12 +709,12 @@ no:
             If before + 4 <= RichTextBox1.TextLength Then
                 ' The mark ends just before the next '#', or at the end of the text, so it
                 ' includes the trailing line breaks.
-                apa = InStr(pos, RichTextBox1.Text, "#")
-                If apa = 0 Then apa = RichTextBox1.TextLength + 1
+                after = InStr(pos, RichTextBox1.Text, "#")
+                If after = 0 Then after = RichTextBox1.TextLength + 1
                 ' Mono's Select reuses the length of the last selection made in code, which keys and
                 ' clicks leave in place, and can then select nothing; clearing it first avoids that.
                 RichTextBox1.SelectionLength = 0
-                RichTextBox1.Select(before - 1, apa - before)
+                RichTextBox1.Select(before - 1, after - before)
                 RichTextBox1.Focus()
                 Return True
             End If
