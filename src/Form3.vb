@@ -195,7 +195,6 @@ Public Class Form3
         b = a.ToUpper
         a = a.ToLower
         last = RichTextBox1.SelectionStart
-        n = RichTextBox1.TextLength
         last -= 1
         If last < 0 Then Return False
         ' KeyPress runs before the typed key enters the text, so only the first a.Length - 1
@@ -390,7 +389,6 @@ hitta:
             year = Val(a)
             ' Only numbers above 2010 count as years; a smaller first number is read as a month.
             If year > 2010 Then
-                year = Val(a)
                 If year > lowest Then lowest = year
                 If year < highest Then highest = year
             End If
@@ -591,7 +589,7 @@ klart2:
                 Form1.Timer1.Enabled = True
                 Exit Sub
             End If
-            x = a + 0
+            x = a
             If x > t.Length Then Exit Do
         Loop While x < t.Length
         RichTextBox1.SelectedText = ut
